@@ -36,7 +36,7 @@ Module PublicModule
 
 
     'プログラムセーブ設定iniファイルを読み込む
-    Private Const DEF_STR As String = Nothing
+    Private Const DEF_STR As String = ""
     Public Function iniロード(ByVal セクション名, ByVal キー名, ByVal ファイル名) As String
 
         'スペース埋めする
