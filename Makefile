@@ -25,7 +25,7 @@ test: build
 	mkdir -p "$(RUN_KEY)"
 	touch "$(RIVALWATCHER_SITES_DATA)"
 	mono build/sites.exe "$(RIVALWATCHER_SITES_DATA)" & sites=$$!; sleep 1; \
-	xvfb-run -a mono "$(NUNIT)" --inprocess --workers=0 --noresult build/RivalWatcher.Tests.dll; rc=$$?; \
+	xvfb-run -a mono "$(NUNIT)" --inprocess --workers=0 --noresult $(NUNIT_ARGS) build/RivalWatcher.Tests.dll; rc=$$?; \
 	kill $$sites; exit $$rc
 
 run: build

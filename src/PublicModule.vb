@@ -915,6 +915,7 @@ IIDXover:
         Try
             Dim sw As New System.IO.StreamWriter(activityFileName, _
                True, System.Text.Encoding.GetEncoding("shift_jis"))
+            sw.NewLine = vbCrLf
 
             sw.WriteLine(リアルタイム & "," & 更新日時 & "," & 機種 & "," & カードネーム & "," & できごと)
 
