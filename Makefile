@@ -24,9 +24,12 @@ test: export RIVALWATCHER_SITES_DATA := $(CURDIR)/build/test-sites.ini
 test: build
 	mkdir -p "$(RUN_KEY)"
 	touch "$(RIVALWATCHER_SITES_DATA)"
-	mono build/sites.exe "$(RIVALWATCHER_SITES_DATA)" & sites=$$!; sleep 1; \
-	xvfb-run -a mono "$(NUNIT)" --inprocess --workers=0 --noresult $(NUNIT_ARGS) build/RivalWatcher.Tests.dll; rc=$$?; \
-	kill $$sites; exit $$rc
+	rm -f build/display
+	Xvfb -displayfd 3 -screen 0 1280x1024x24 3>build/display & xvfb=$$!; \
+	mono build/sites.exe "$(RIVALWATCHER_SITES_DATA)" & sites=$$!; \
+	while [ ! -s build/display ]; do sleep 0.1; done; \
+	DISPLAY=:$$(cat build/display) mono "$(NUNIT)" --inprocess --workers=0 --noresult $(NUNIT_ARGS) build/RivalWatcher.Tests.dll; rc=$$?; \
+	kill $$sites $$xvfb; exit $$rc
 
 run: build
 	mkdir -p "$(RUN_KEY)"
