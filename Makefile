@@ -27,9 +27,10 @@ test: build
 	rm -f build/display
 	Xvfb -displayfd 3 -screen 0 1280x1024x24 3>build/display & xvfb=$$!; \
 	mono build/sites.exe "$(RIVALWATCHER_SITES_DATA)" & sites=$$!; \
-	while [ ! -s build/display ]; do sleep 0.1; done; \
-	DISPLAY=:$$(cat build/display) mono "$(NUNIT)" --inprocess --workers=0 --noresult $(NUNIT_ARGS) build/RivalWatcher.Tests.dll; rc=$$?; \
-	kill $$sites $$xvfb; exit $$rc
+	while [ ! -s build/display ]; do sleep 0.1; done; export DISPLAY=:$$(cat build/display); \
+	openbox & wm=$$!; sleep 1; \
+	mono "$(NUNIT)" --inprocess --workers=0 --noresult $(NUNIT_ARGS) build/RivalWatcher.Tests.dll; rc=$$?; \
+	kill $$sites $$wm $$xvfb; exit $$rc
 
 run: build
 	mkdir -p "$(RUN_KEY)"

@@ -1029,8 +1029,8 @@ IIDXover:
 #Region "Activityのポップアップの項"
 
     Public Function 虹ネームチェック() As Boolean
-        If CLng(Val(iniロード("GF", "MYSKILL", latestFileName))) >= 8500 Then 虹ネームチェック = True
-        If CLng(Val(iniロード("DM", "MYSKILL", latestFileName))) >= 8500 Then 虹ネームチェック = True
+        If Val(iniロード("GF", "MYSKILL", latestFileName)) >= 8500 Then 虹ネームチェック = True
+        If Val(iniロード("DM", "MYSKILL", latestFileName)) >= 8500 Then 虹ネームチェック = True
     End Function
 
 #End Region

@@ -180,7 +180,7 @@ Public Class 巡回Tests
         巡回開始()
         Dim popup = MyProject.Forms.Frm_ポップアップ
         Assert.That(popup.Visible, [Is].True)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(popup.Lbl_2行目, {EventArgs.Empty})
+        起こす(popup.Lbl_2行目, "OnClick", EventArgs.Empty)
         Assert.That(main.Visible, [Is].True)
         Assert.That(main.WindowState, [Is].EqualTo(FormWindowState.Normal))
         Assert.That(popup.Visible, [Is].False)

@@ -49,6 +49,8 @@ COUNT=42
             File.Delete(name)
         Next
         lastUpdate = Nothing
+        Array.Clear(iniDDRer, 0, iniDDRer.Length)
+        Array.Clear(iniLR2er, 0, iniLR2er.Length)
         データ(基本データ)
         サインイン()
     End Sub
@@ -86,6 +88,9 @@ COUNT=42
         If MyProject.Forms.m_RivalWatcher IsNot Nothing Then MyProject.Forms.RivalWatcher.Timer.Enabled = False
         MyProject.Forms.RivalWatcher = Nothing
         MyProject.Forms.Frm_ポップアップ = Nothing
+        For Each form In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not TypeOf f Is Global.RivalWatcher.WebBrowser).ToList()
+            form.Dispose()
+        Next
         MyProject.Forms.WebBrowser.Timer.Enabled = False
         MyProject.Forms.WebBrowser.Hide()
     End Sub
@@ -107,6 +112,11 @@ COUNT=42
         Loop
         Return True
     End Function
+
+    ' コントロールの保護されたイベントを起こす (OnClick、OnKeyPress など)
+    Public Sub 起こす(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
 
     Public Function ログ() As String
         Return String.Join(vbLf, メイン().Lb_EventLog.Items.Cast(Of String)())
