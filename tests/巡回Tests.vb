@@ -172,7 +172,7 @@ Public Class 巡回Tests
         Assert.That(行("DDR"), [Is].Not.Empty)
     End Sub
 
-    <Test> Public Sub ポップアップの文字で画面を戻し自動で閉じる()
+    <Test> Public Sub ポップアップの文字で画面を戻しほかで閉じ自動でも閉じる()
         設定(Sub() iniAutoClose = True)
         Dim main = 起動()
         main.WindowState = FormWindowState.Minimized
@@ -184,6 +184,12 @@ Public Class 巡回Tests
         Assert.That(main.Visible, [Is].True)
         Assert.That(main.WindowState, [Is].EqualTo(FormWindowState.Normal))
         Assert.That(popup.Visible, [Is].False)
+
+        main.Visible = False
+        ポップアップ表示()
+        起こす(MyProject.Forms.Frm_ポップアップ, "OnClick", EventArgs.Empty)
+        Assert.That(main.Visible, [Is].False)
+        Assert.That(MyProject.Forms.Frm_ポップアップ.Visible, [Is].False)
 
         ポップアップ表示()
         popup = MyProject.Forms.Frm_ポップアップ
