@@ -1,13 +1,6 @@
 ' 巡回: DDR、GITADORA GF/DM、IIDX、LR2、メンテナンスとサインアウト、カウントダウン、ポップアップ
 Public Class 巡回Tests
-
-    <SetUp> Public Sub SetUp()
-        初期化()
-    End Sub
-
-    <TearDown> Public Sub TearDown()
-        終了()
-    End Sub
+    Inherits 画面のテスト
 
     Private Function 巡回() As Global.RivalWatcher.RivalWatcher
         メイン().Btn_今すぐ巡回.PerformClick()

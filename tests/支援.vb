@@ -141,3 +141,16 @@ COUNT=42
     End Function
 
 End Module
+
+' 各テストの前に初期化し、後で画面を閉じる
+Public MustInherit Class 画面のテスト
+
+    <SetUp> Public Sub SetUp()
+        初期化()
+    End Sub
+
+    <TearDown> Public Sub TearDown()
+        終了()
+    End Sub
+
+End Class

@@ -2,16 +2,9 @@
 Imports Microsoft.Win32
 
 Public Class 画面Tests
+    Inherits 画面のテスト
 
     Private Const RUNキー As String = "Software\Microsoft\Windows\CurrentVersion\Run"
-
-    <SetUp> Public Sub SetUp()
-        初期化()
-    End Sub
-
-    <TearDown> Public Sub TearDown()
-        終了()
-    End Sub
 
     Private Function 設定画面() As Frm_設定
         MyProject.Forms.Frm_設定.Show()

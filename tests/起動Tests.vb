@@ -1,13 +1,6 @@
 ' 起動、GATEログイン状態、ログイン・ログアウト、監視の切り替え
 Public Class 起動Tests
-
-    <SetUp> Public Sub SetUp()
-        初期化()
-    End Sub
-
-    <TearDown> Public Sub TearDown()
-        終了()
-    End Sub
+    Inherits 画面のテスト
 
     <Test> Public Sub Configがなければ既定値を保存し次の起動で読む()
         Dim main = 起動()
