@@ -137,13 +137,16 @@ Public Class 巡回Tests
         Assert.That(ポップアップ(), [Is].EqualTo("HEIDI が LR2 をプレイ|星の器|HARD CLEAR / プレイ回数: 43"))
     End Sub
 
-    <Test> Public Sub メンテナンス中は巡回しない()
+    <Test> Public Sub メンテナンス中は巡回せずログイン状態にメンテ中と出す()
         起動()
         データ(基本データ.Replace("MAINTENANCE=0", "MAINTENANCE=1"))
         巡回()
         Assert.That(メイン().Status_GATEログイン.Text, [Is].EqualTo("OK(メンテ中)"))
         StringAssert.Contains("eAMUSEMENTがメンテナンス中のため、巡回を中断します", ログ())
         Assert.That(メイン().Lv_Activity.Items.Count, [Is].EqualTo(0))
+        サインアウト()
+        巡回開始()
+        Assert.That(メイン().Status_GATEログイン.Text, [Is].EqualTo("NG(メンテ中)"))
     End Sub
 
     <Test> Public Sub サインアウトしていれば巡回も監視もやめる()
