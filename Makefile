@@ -2,7 +2,7 @@
 # and runs the tests under Xvfb with the stand-in sites running; `make run` starts the stand-in
 # sites and then the program on the current DISPLAY.
 SITES ?= http://127.0.0.1:8573/
-NUNIT := $(HOME)/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe
+NUNIT = $(shell dotnet nuget locals global-packages -l | sed "s/^global-packages: //")nunit.consolerunner/3.16.3/tools/nunit3-console.exe
 RUN_KEY := $(HOME)/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
 export MONO_IOMAP := all
 export MONO_BROWSER_ENGINE := webkit
