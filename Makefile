@@ -9,6 +9,10 @@ export MONO_BROWSER_ENGINE := webkit
 export MONO_PATH := $(CURDIR)/build
 export LD_LIBRARY_PATH := $(CURDIR)/build
 export RIVALWATCHER_SITES := $(SITES)
+# With no sound device, ALSA's null device stands in for one (stubs/sound/asound.conf).
+ifeq ($(wildcard /dev/snd/pcm*),)
+export ALSA_CONFIG_PATH := /usr/share/alsa/alsa.conf:$(CURDIR)/stubs/sound/asound.conf
+endif
 
 .PHONY: build test run
 build:
