@@ -60,6 +60,9 @@ Namespace Mono.WebKit
             ElseIf name = "get_Document" Then
                 result = ページ
             ElseIf name = "Load" OrElse name = "get_Initialized" Then
+                ' The control's finalizer would call Shutdown through this proxy, which Mono cannot do
+                ' at exit; the engine holds nothing to shut down.
+                If name = "Load" Then GC.SuppressFinalize(System.Windows.Forms.Control.FromHandle(CType([call].InArgs(0), IntPtr)))
                 result = True
             End If
             Return 戻り値(result, [call])
