@@ -30,7 +30,7 @@ test: build
 	touch "$(RIVALWATCHER_SITES_DATA)"
 	rm -f build/display
 	Xvfb -displayfd 3 -screen 0 1280x1024x24 3>build/display & xvfb=$$!; \
-	mono build/sites.exe "$(RIVALWATCHER_SITES_DATA)" & sites=$$!; \
+	mono build/sites.exe "$(RIVALWATCHER_SITES_DATA)" build/test-sites.signedin & sites=$$!; \
 	while [ ! -s build/display ]; do sleep 0.1; done; export DISPLAY=:$$(cat build/display); \
 	openbox & wm=$$!; sleep 1; \
 	mono "$(NUNIT)" --inprocess --workers=0 --noresult $(NUNIT_ARGS) build/RivalWatcher.Tests.dll; rc=$$?; \
@@ -38,5 +38,5 @@ test: build
 
 run: build
 	mkdir -p "$(RUN_KEY)"
-	mono build/sites.exe stubs/sites/sites.ini & sites=$$!; \
+	mono build/sites.exe stubs/sites/sites.ini build/sites.signedin & sites=$$!; \
 	(cd build && mono RivalWatcher.exe); kill $$sites

@@ -1,7 +1,8 @@
 ' Stand-in for the e-amusement GATE site (p.eagate.573.jp) with its sign-in, and for the LR2IR
 ' ranking site (www.dream-pro.info). It serves, on the address that RIVALWATCHER_SITES names
 ' (http://127.0.0.1:PORT/), the pages that RivalWatcher reads, made on each request from the data
-' file named on the command line (see sites.ini). It holds one state of its own: signed in or not.
+' file named first on the command line (see sites.ini). It holds one state of its own: signed in or
+' not, kept in the file named second, so that a sign-in outlasts a restart as it does on GATE.
 ' A sign-in form posted to /gate/p/login.html with the file's ID and PASSWORD signs in;
 ' /gate/p/logout.html signs out.
 Imports System.IO
@@ -13,9 +14,12 @@ Module Sites
     Private データファイル As String
     Private データ As Dictionary(Of String, Dictionary(Of String, String))
     Private ログイン中 As Boolean
+    Private 状態ファイル As String
 
     Sub Main(ByVal args As String())
         データファイル = args(0)
+        状態ファイル = args(1)
+        ログイン中 = File.Exists(状態ファイル) AndAlso File.ReadAllText(状態ファイル) = "1"
         Dim listener As New HttpListener()
         listener.Prefixes.Add(Environment.GetEnvironmentVariable("RIVALWATCHER_SITES"))
         listener.Start()
@@ -83,10 +87,10 @@ Module Sites
 
         If path = "/gate/p/login.html" AndAlso request.HttpMethod = "POST" Then
             Dim form = HttpUtility.ParseQueryString(New StreamReader(request.InputStream).ReadToEnd())
-            ログイン中 = form("id") = 値("GATE", "ID") AndAlso form("password") = 値("GATE", "PASSWORD")
+            記録(form("id") = 値("GATE", "ID") AndAlso form("password") = 値("GATE", "PASSWORD"))
         End If
         If path = "/gate/p/logout.html" Then
-            ログイン中 = False
+            記録(False)
             Return 枠("ログアウトしました")
         End If
         If path.StartsWith("/game/") AndAlso 値("GATE", "MAINTENANCE") = "1" Then Return 枠("メンテナンスのお知らせ")
@@ -146,6 +150,11 @@ Module Sites
         End Select
         Return GATE("マイページ")
     End Function
+
+    Private Sub 記録(ByVal signedIn As Boolean)
+        ログイン中 = signedIn
+        File.WriteAllText(状態ファイル, If(signedIn, "1", "0"))
+    End Sub
 
     Private Function LR2(ByVal id As String) As String
         Dim player = "LR2 " & id
