@@ -372,16 +372,16 @@ Public Class RivalWatcher
         If InStr(select1st.SubItems(4).Text, " にプレーヤー名を変更しました。") > 0 Then
             link = "https://twitter.com/intent/tweet?ref_src=twsrc%5Etfw&text=" & _
                     "見ているぞ＜●＞＜●＞ " & _
-                    select1st.SubItems(4).Text & " " & _
-                    select1st.SubItems(1).Text & " - RivalWatcherによる監視 " & _
+                    Uri.EscapeDataString(select1st.SubItems(4).Text) & " " & _
+                    Uri.EscapeDataString(select1st.SubItems(1).Text) & " - RivalWatcherによる監視 " & _
                     "http%3A%2F%2Fhomepage.example%2F&tw_p=tweetbutton"
         Else
             link = "https://twitter.com/intent/tweet?ref_src=twsrc%5Etfw&text=" & _
                     "見ているぞ＜●＞＜●＞ " & _
-                    select1st.SubItems(3).Text & " さんが " & _
-                    select1st.SubItems(2).Text & " で " & _
-                    select1st.SubItems(4).Text & " " & _
-                    select1st.SubItems(1).Text & " - RivalWatcherによる監視 " & _
+                    Uri.EscapeDataString(select1st.SubItems(3).Text) & " さんが " & _
+                    Uri.EscapeDataString(select1st.SubItems(2).Text) & " で " & _
+                    Uri.EscapeDataString(select1st.SubItems(4).Text) & " " & _
+                    Uri.EscapeDataString(select1st.SubItems(1).Text) & " - RivalWatcherによる監視 " & _
                     "http%3A%2F%2Fhomepage.example%2F&tw_p=tweetbutton"
 
         End If
