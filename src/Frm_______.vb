@@ -72,10 +72,10 @@ Public Class Frm_ポップアップ
 
 
         'フォームの位置を初期値に設定する。
-        Me.Top = workHeight - Me.Height - 10
+        Me.Top = Screen.PrimaryScreen.WorkingArea.Top + workHeight - Me.Height - 10
         ' Places the notice 10 px from the right and bottom of the primary working area. For a
         ' 1920x1040 area and a 224x86 form, Left is 1686 and Top is 944.
-        Me.Left = workWidth - Me.Width - 10
+        Me.Left = Screen.PrimaryScreen.WorkingArea.Left + workWidth - Me.Width - 10
 
     End Sub
 
