@@ -644,7 +644,7 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                     GFRiverChanged = True
                 End If
 
-                If Not 新規登録フラグ And Not 削除フラグ Then
+                If Not 新規登録フラグ And Not 削除フラグ And Not プレーヤー名変更フラグ Then
                     If スキル > 前回のスキル Then
                         スキル差 = スキル - 前回のスキル
                         EventLogAdd("[DM] RIVAL" & i & " のスキルポイント上昇: " & Format(前回のスキル, "0.00") & " -> " & Format(スキル, "0.00") & " (+" & Format(スキル差, "0.00") & ")")
@@ -913,13 +913,13 @@ IIDXover:
         End If
 
         Try
-            Dim sw As New System.IO.StreamWriter(activityFileName, _
+            Using sw As New System.IO.StreamWriter(activityFileName, _
                True, System.Text.Encoding.GetEncoding("shift_jis"))
-            sw.NewLine = vbCrLf
+                sw.NewLine = vbCrLf
 
-            sw.WriteLine(リアルタイム & "," & 更新日時 & "," & 機種 & "," & カードネーム & "," & できごと)
+                sw.WriteLine(リアルタイム & "," & 更新日時 & "," & 機種 & "," & カードネーム & "," & できごと)
 
-            sw.Close()
+            End Using
 
         Catch ex As System.IO.FileNotFoundException
             EventLogAdd("Activity.csv が見つからないので、CSVに書き出せませんでした。")
@@ -1042,12 +1042,12 @@ IIDXover:
         Dim byteSjis As Byte()
 
         ' Unicodeコードの文字列をSJIS文字コードのバイト配列へと変換
-        byteSjis = System.Text.Encoding.GetEncoding(932).GetBytes(文字列)
+        byteSjis = System.Text.Encoding.GetEncoding(932, New System.Text.EncoderReplacementFallback(" "), System.Text.DecoderFallback.ReplacementFallback).GetBytes(文字列)
 
         ' SJIS文字コードのバイト配列を文字列へ再変換
         strSjis = System.Text.Encoding.GetEncoding(932).GetString(byteSjis)
 
-        Return Replace(strSjis, "?", " ")
+        Return strSjis
 
     End Function
 #End Region
