@@ -7,7 +7,7 @@ Public Class Frm_おまけ
     ''' <summary>
     ''' デバッグ用ボタン
     ''' </summary>
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Btn_デバッグ.Click
+    Private Sub Btn_デバッグ_Click(sender As System.Object, e As System.EventArgs) Handles Btn_デバッグ.Click
         'URLへ飛ばす
         My.Forms.WebBrowser.GateBrowser.Navigate("https://p.eagate.573.jp/game/2dx/25/p/rival/rival_follow.html")
         ログイン状態判定(False, "")

@@ -94,7 +94,7 @@ Public Class Frm_ポップアップ
     ''' A click on the form outside the labels only closes the notice and leaves the main window as
     ''' it is.
     ''' </summary>
-    Private Sub Lbl_タイトル_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click
+    Private Sub Frm_ポップアップ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click
         Me.Close()
     End Sub
 
