@@ -522,7 +522,7 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
 
         '●GITADORA GF
         Dim GFmySkill As Single
-        Dim GFRiverChanged As Boolean = False
+        Dim GFDMRivalChanged As Boolean = False
 
         WebBrowser.GateBrowser.Navigate("https://p.eagate.573.jp/game/gfdm/gitadora_exchain/p/eam/playdata/profile.html")
         ログイン状態判定(False)
@@ -580,7 +580,7 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                         ActivityAdd(巡回済フラグ, Date.Now, "GF", プレーヤー名, 前回のプレーヤー名 & " が " & プレーヤー名 & " にプレーヤー名を変更しました。(RIVAL" & i & ")")
                     End If
                     iniセーブ("GF", "RIVAL" & i & "NAME", プレーヤー名, latestFileName)
-                    GFRiverChanged = True
+                    GFDMRivalChanged = True
                 End If
 
                 If Not 新規登録フラグ And Not 削除フラグ And Not プレーヤー名変更フラグ Then
@@ -589,24 +589,24 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                         EventLogAdd("[GF] RIVAL" & i & " のスキルポイント上昇: " & Format(前回のスキル, "0.00") & " -> " & Format(スキル, "0.00") & " (+" & Format(スキル差, "0.00") & ")")
                         ActivityAdd(巡回済フラグ, Date.Now, "GF", プレーヤー名, "スキルポイント上昇 " & Format(前回のスキル, "0.00") & " -> " & Format(スキル, "0.00") & " (+" & Format(スキル差, "0.00") & ")")
                         iniセーブ("GF", "RIVAL" & i & "SKILL", Format(スキル, "0.00"), latestFileName)
-                        GFRiverChanged = True
+                        GFDMRivalChanged = True
                     ElseIf スキル < 前回のスキル Then
                         スキル差 = 前回のスキル - スキル
                         EventLogAdd("[GF] RIVAL" & i & " のスキルポイント減少: " & Format(前回のスキル, "0.00") & " -> " & Format(スキル, "0.00") & " (-" & Format(スキル差, "0.00") & ")")
                         iniセーブ("GF", "RIVAL" & i & "SKILL", Format(スキル, "0.00"), latestFileName)
-                        GFRiverChanged = True
+                        GFDMRivalChanged = True
                     End If
                 End If
 
             Next
 
 
-            If Not GFRiverChanged Then
+            If Not GFDMRivalChanged Then
                 EventLogAdd("[GF] ライバルに更新なし")
             End If
 
 
-            GFRiverChanged = False
+            GFDMRivalChanged = False
 
             WebBrowser.GateBrowser.Navigate("https://p.eagate.573.jp/game/gfdm/gitadora_exchain/p/eam/setting/rival_edit.html?gtype=dm")
             ログイン状態判定(False)
@@ -641,7 +641,7 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                         ActivityAdd(巡回済フラグ, Date.Now, "DM", プレーヤー名, 前回のプレーヤー名 & " が " & プレーヤー名 & " にプレーヤー名を変更しました。(RIVAL" & i & ")")
                     End If
                     iniセーブ("DM", "RIVAL" & i & "NAME", プレーヤー名, latestFileName)
-                    GFRiverChanged = True
+                    GFDMRivalChanged = True
                 End If
 
                 If Not 新規登録フラグ And Not 削除フラグ And Not プレーヤー名変更フラグ Then
@@ -650,16 +650,16 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                         EventLogAdd("[DM] RIVAL" & i & " のスキルポイント上昇: " & Format(前回のスキル, "0.00") & " -> " & Format(スキル, "0.00") & " (+" & Format(スキル差, "0.00") & ")")
                         ActivityAdd(巡回済フラグ, Date.Now, "DM", プレーヤー名, "スキルポイント上昇 " & Format(前回のスキル, "0.00") & " -> " & Format(スキル, "0.00") & " (+" & Format(スキル差, "0.00") & ")")
                         iniセーブ("DM", "RIVAL" & i & "SKILL", Format(スキル, "0.00"), latestFileName)
-                        GFRiverChanged = True
+                        GFDMRivalChanged = True
                     ElseIf スキル < 前回のスキル Then
                         スキル差 = 前回のスキル - スキル
                         EventLogAdd("[DM] RIVAL" & i & " のスキルポイント減少: " & Format(前回のスキル, "0.00") & " -> " & Format(スキル, "0.00") & " (-" & Format(スキル差, "0.00") & ")")
                         iniセーブ("DM", "RIVAL" & i & "SKILL", Format(スキル, "0.00"), latestFileName)
-                        GFRiverChanged = True
+                        GFDMRivalChanged = True
                     End If
                 End If
             Next
-            If Not GFRiverChanged Then
+            If Not GFDMRivalChanged Then
                 EventLogAdd("[DM] ライバルに更新なし")
             End If
 
@@ -677,14 +677,14 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
             Exit Sub
         End If
 
-        Dim IIDXrivaler1p(), rivaler(), rivalerid() As String
+        Dim rivalerIIDXID(), rivaler(), rivalerid() As String
 
 
         If InStr(WebBrowser.GateBrowser.Document.Body.InnerText, "さんのページ") > 0 Then
 
             'フォローリスト巡回・取得
             Dim rivaleridnum, k As Integer
-            Dim name1p As String
+            Dim rivaleridbuf As String
 
             rivaleridnum = 0
             k = 0
@@ -699,17 +699,17 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                 If InStr(WebBrowser.GateBrowser.Document.Body.InnerText, "プレーヤーが存在しません") > 0 Then Exit Do
 
                 rivaleridnum = rivaleridnum + WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr").Count - 1
-                ReDim Preserve IIDXrivaler1p(rivaleridnum)
+                ReDim Preserve rivalerIIDXID(rivaleridnum)
                 ReDim Preserve rivaler(rivaleridnum)
                 ReDim Preserve rivalerid(rivaleridnum)
 
                 For i = k To rivaleridnum - 1
-                    IIDXrivaler1p(i) = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(2).InnerText   'maod対応
+                    rivalerIIDXID(i) = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(2).InnerText   'maod対応
                     rivaler(i) = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(1).InnerText
-                    name1p = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(1).InnerHtml
-                    name1p = Mid(name1p, InStr(name1p, "rival=") + 6)
-                    name1p = Left(name1p, InStr(name1p, """") - 1)
-                    rivalerid(i) = name1p
+                    rivaleridbuf = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(1).InnerHtml
+                    rivaleridbuf = Mid(rivaleridbuf, InStr(rivaleridbuf, "rival=") + 6)
+                    rivaleridbuf = Left(rivaleridbuf, InStr(rivaleridbuf, """") - 1)
+                    rivalerid(i) = rivaleridbuf
                 Next
 
                 If rivaleridnum Mod 20 = 0 Then
@@ -729,7 +729,7 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
 
             Dim MyBuf, LogStrtmp As String
             For i = 0 To rivaleridnum - 1
-                MyBuf = iniロード("IIDX", IIDXrivaler1p(i), latestFileName)
+                MyBuf = iniロード("IIDX", rivalerIIDXID(i), latestFileName)
                 WebBrowser.GateBrowser.Navigate("https://p.eagate.573.jp/game/2dx/26/djdata/music/recent_rival.html?rival=" & rivalerid(i))
 
                 ログイン状態判定(False)
@@ -751,10 +751,10 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                         LogStrtmp = LogStrtmp & " (更新あり) " & IIDXNewSong
                         If MyBuf = "" Then
                             ActivityAdd(False, Date.Now, "IIDX", rivaler(i), IIDXNewSong & " をプレイ")
-                            iniセーブ("IIDX", IIDXrivaler1p(i), IIDXNewSong, latestFileName)
+                            iniセーブ("IIDX", rivalerIIDXID(i), IIDXNewSong, latestFileName)
                         Else
                             ActivityAdd(巡回済フラグ, Date.Now, "IIDX", rivaler(i), IIDXNewSong & " をプレイ")
-                            iniセーブ("IIDX", IIDXrivaler1p(i), IIDXNewSong, latestFileName)
+                            iniセーブ("IIDX", rivalerIIDXID(i), IIDXNewSong, latestFileName)
                         End If
                     End If
                     EventLogAdd(LogStrtmp)
