@@ -62,7 +62,7 @@ Public Class Frm_ポップアップ
     ''' </summary>
     Private Sub Frm_ポップアップ_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         'フォームを最前面にする
-        Dim result As Long = SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, SWP_SHOWWINDOW Or SWP_NOMOVE Or SWP_NOSIZE)
+        SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, SWP_SHOWWINDOW Or SWP_NOMOVE Or SWP_NOSIZE)
         '拡張スタイルにWS_EX_NOACTIVATEを加える
         SetWindowLong(Me.Handle, GWL_EXSTYLE, GetWindowLong(Me.Handle, GWL_EXSTYLE) Or WS_EX_NOACTIVATE)
 

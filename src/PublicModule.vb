@@ -170,35 +170,35 @@ Module PublicModule
 
     Public Sub iniファイルにセーブ()
 
-        iniセーブ("WINDOWS", "STARTUP", CInt(iniStartUp) + 0, iniFileName)
+        iniセーブ("WINDOWS", "STARTUP", CInt(iniStartUp), iniFileName)
 
-        iniセーブ("WINDOWS", "MINIMIZE", CInt(iniMinimize) + 0, iniFileName)
-        iniセーブ("WINDOWS", "CLOSETOMINIMIZE", CInt(iniCloseToMinimize) + 0, iniFileName)
-        iniセーブ("WINDOWS", "EVENTLOGVIEW", CInt(iniEventLogView) + 0, iniFileName)
+        iniセーブ("WINDOWS", "MINIMIZE", CInt(iniMinimize), iniFileName)
+        iniセーブ("WINDOWS", "CLOSETOMINIMIZE", CInt(iniCloseToMinimize), iniFileName)
+        iniセーブ("WINDOWS", "EVENTLOGVIEW", CInt(iniEventLogView), iniFileName)
 
-        iniセーブ("WATCH", "INTERVAL", iniInterval + 0, iniFileName)
-        iniセーブ("WATCH", "AUTOSTART", CInt(iniAutoStart) + 0, iniFileName)
-        iniセーブ("WATCH", "MAINTETHROUGH", CInt(iniMainteThrough) + 0, iniFileName)
-        iniセーブ("POPUP", "AUTOCLOSE", CInt(iniAutoClose) + 0, iniFileName)
+        iniセーブ("WATCH", "INTERVAL", iniInterval, iniFileName)
+        iniセーブ("WATCH", "AUTOSTART", CInt(iniAutoStart), iniFileName)
+        iniセーブ("WATCH", "MAINTETHROUGH", CInt(iniMainteThrough), iniFileName)
+        iniセーブ("POPUP", "AUTOCLOSE", CInt(iniAutoClose), iniFileName)
 
-        iniセーブ("DDR", "GATE", CInt(iniDDRerGATE) + 0, iniFileName)
+        iniセーブ("DDR", "GATE", CInt(iniDDRerGATE), iniFileName)
         For i As Long = 0 To 9
-            iniセーブ("DDR", "RIVAL" & Format(i + 1, "00"), iniDDRer(i) + 0, iniFileName)
+            iniセーブ("DDR", "RIVAL" & Format(i + 1, "00"), iniDDRer(i), iniFileName)
         Next
-        iniセーブ("DDR", "POPUP", CInt(iniDdrPopUp) + 0, iniFileName)
-        iniセーブ("DDR", "SOUND", CInt(iniDdrSound) + 0, iniFileName)
+        iniセーブ("DDR", "POPUP", CInt(iniDdrPopUp), iniFileName)
+        iniセーブ("DDR", "SOUND", CInt(iniDdrSound), iniFileName)
 
-        iniセーブ("GITADORA", "POPUP", CInt(iniGdPopUp) + 0, iniFileName)
-        iniセーブ("GITADORA", "SOUND", CInt(iniGdSound) + 0, iniFileName)
+        iniセーブ("GITADORA", "POPUP", CInt(iniGdPopUp), iniFileName)
+        iniセーブ("GITADORA", "SOUND", CInt(iniGdSound), iniFileName)
 
-        iniセーブ("IIDX", "POPUP", CInt(iniIIDXPopUP) + 0, iniFileName)
-        iniセーブ("IIDX", "SOUND", CInt(iniIIDXSound) + 0, iniFileName)
+        iniセーブ("IIDX", "POPUP", CInt(iniIIDXPopUP), iniFileName)
+        iniセーブ("IIDX", "SOUND", CInt(iniIIDXSound), iniFileName)
 
         For i As Long = 0 To 9
-            iniセーブ("LR2", "RIVAL" & Format(i + 1, "00"), iniLR2er(i) + 0, iniFileName)
+            iniセーブ("LR2", "RIVAL" & Format(i + 1, "00"), iniLR2er(i), iniFileName)
         Next
-        iniセーブ("LR2", "POPUP", CInt(iniLR2PopUp) + 0, iniFileName)
-        iniセーブ("LR2", "SOUND", CInt(iniLR2Sound) + 0, iniFileName)
+        iniセーブ("LR2", "POPUP", CInt(iniLR2PopUp), iniFileName)
+        iniセーブ("LR2", "SOUND", CInt(iniLR2Sound), iniFileName)
 
         If iniStartUp Then
             スタートアップに登録()
@@ -261,7 +261,7 @@ Module PublicModule
     Public Sub WebBrowserのバージョンを変更()
         Dim regkey As Microsoft.Win32.RegistryKey
         regkey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION")
-        regkey.SetValue(Mid(Application.ExecutablePath, InStrRev(Application.ExecutablePath, "\", , CompareMethod.Text) + 1), CInt(11000))
+        regkey.SetValue(Mid(Application.ExecutablePath, InStrRev(Application.ExecutablePath, "\", , CompareMethod.Text) + 1), 11000)
         regkey.Close()
     End Sub
 #End Region
@@ -704,7 +704,7 @@ k:      While WebBrowser.GateBrowser.ReadyState <> WebBrowserReadyState.Complete
                 ReDim Preserve rivalerid(rivaleridnum)
 
                 For i = k To rivaleridnum - 1
-                    rivalerIIDXID(i) = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(2).InnerText   'maod対応
+                    rivalerIIDXID(i) = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(2).InnerText   'mod対応
                     rivaler(i) = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(1).InnerText
                     rivaleridbuf = WebBrowser.GateBrowser.Document.GetElementsByTagName("table")(0).GetElementsByTagName("tr")(i Mod 20 + 1).GetElementsByTagName("td")(1).InnerHtml
                     rivaleridbuf = Mid(rivaleridbuf, InStr(rivaleridbuf, "rival=") + 6)
@@ -1038,16 +1038,13 @@ IIDXover:
 #Region "Unicode to SJIS"
 
     Public Function UnicodeをSJISに変換(ByVal 文字列 As String) As String
-        Dim strSjis As String
         Dim byteSjis As Byte()
 
         ' Unicodeコードの文字列をSJIS文字コードのバイト配列へと変換
         byteSjis = System.Text.Encoding.GetEncoding(932, New System.Text.EncoderReplacementFallback(" "), System.Text.DecoderFallback.ReplacementFallback).GetBytes(文字列)
 
         ' SJIS文字コードのバイト配列を文字列へ再変換
-        strSjis = System.Text.Encoding.GetEncoding(932).GetString(byteSjis)
-
-        Return strSjis
+        Return System.Text.Encoding.GetEncoding(932).GetString(byteSjis)
 
     End Function
 #End Region

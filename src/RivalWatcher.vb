@@ -351,7 +351,7 @@ Public Class RivalWatcher
             Exit Sub
         End If
 
-        Dim select1st As New ListViewItem
+        Dim select1st As ListViewItem
         ' Only the first selected row is tweeted.
         select1st = Lv_Activity.SelectedItems.Item(0)
 
