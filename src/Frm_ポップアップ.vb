@@ -102,14 +102,14 @@ Public Class Frm_ポップアップ
     ''' 自動消滅タイマーが実行されたときのイベントハンドラ
     ''' </summary>
     Private Sub Timer_AutoClose_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer_AutoClose.Tick
-        ' Stops this timer so the 4-second wait ends once and hands over to the fade timer.
+        ' Stops this timer so the 5-second wait set by ポップアップ表示 ends once and hands over to the fade timer.
         Timer_AutoClose.Enabled = False
         Timer_Close.Enabled = True
     End Sub
 
     ''' <summary>
-    ''' Fades the notice out. Opacity starts at 0.9 and drops by 0.05 every 20 ms, so the fade takes
-    ''' about 18 ticks, roughly 0.36 s.
+    ''' Fades the notice out. Opacity starts at 1 (ポップアップ表示 sets it) and drops by 0.05 every
+    ''' 20 ms, so the fade takes about 20 ticks, roughly 0.4 s.
     ''' </summary>
     Private Sub Timer_Close_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer_Close.Tick
         ' Only subtract while the result stays above zero. The step that would reach zero closes
